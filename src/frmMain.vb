@@ -27,17 +27,19 @@ Public Class frmMain
             Else
 
                 Try
-                    File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc")
+                    File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc").Close()
                     Dim Reg As Microsoft.Win32.RegistryKey
                     Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Authentication\LogonUI\Background\", True)
                     ' regenable is an Integer, so SetValue stores a DWORD 1. Windows 7 only uses
                     ' the image in oobe\info\backgrounds while this value is 1.
                     Reg.SetValue("OEMBackground", regenable)
+                    Reg.Close()
 
                 Catch ex As Exception
                     MessageBox.Show("Unable to create run files and/or access the registry", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End
                 End Try
+                LoadImages()
 
             End If
 
@@ -45,14 +47,16 @@ Public Class frmMain
 
             Try
                 Directory.CreateDirectory(cdfolder + "/logonscreenrotator/")
-                File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc")
+                File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc").Close()
                 Dim Reg As Microsoft.Win32.RegistryKey
                 Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Authentication\LogonUI\Background\", True)
                 Reg.SetValue("OEMBackground", regenable)
+                Reg.Close()
             Catch ex As Exception
                 MessageBox.Show("Unable to create run files and/or access the registry", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End
             End Try
+            LoadImages()
 
 
         End If
@@ -435,7 +439,7 @@ Start:
             SaveSetting("logonscreenrotator", "Images", "Initial", scr)
             ' The copy is the program the task starts. Form1_Load takes the rotation path only
             ' when started from this folder.
-            File.Copy(Environment.CurrentDirectory + "\logonscreenrotator.exe", System.Environment.SystemDirectory.Chars(0) + ":\logonscreenrotator\logonscreenrotator.exe", True)
+            File.Copy(Application.ExecutablePath, System.Environment.SystemDirectory.Chars(0) + ":\logonscreenrotator\logonscreenrotator.exe", True)
 
             task.Connect()
 
@@ -458,8 +462,8 @@ Start:
 
             ' This path and the copy destination above have to name the same folder. Form1_Load
             ' recognises a logon run by this location.
-            action.Path = "C:\LogonScreenRotator\LogonScreenRotator.exe"
-            action.WorkingDirectory = "C:\LogonScreenRotator"
+            action.Path = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator\LogonScreenRotator.exe"
+            action.WorkingDirectory = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator"
 
             Dim tasks As TaskScheduler.ITaskFolder = task.GetFolder("\")
             ' Flag 6 is create-or-update, so saving again replaces the existing
