@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class frmMain
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim regenable As Integer = "1"
         ' The drive letter of the system folder, e.g. "C:\Windows\system32" gives "C:". The
         ' install folder and the marker file live on this drive.
@@ -437,7 +437,7 @@ Start:
         Try
             ' Stored as the previous slot, so the first logon run picks a different image.
             SaveSetting("logonscreenrotator", "Images", "Initial", scr)
-            ' The copy is the program the task starts. Form1_Load takes the rotation path only
+            ' The copy is the program the task starts. frmMain_Load takes the rotation path only
             ' when started from this folder.
             File.Copy(Application.ExecutablePath, System.Environment.SystemDirectory.Chars(0) + ":\logonscreenrotator\logonscreenrotator.exe", True)
 
@@ -460,7 +460,7 @@ Start:
             Dim action As TaskScheduler.IExecAction = td.Actions.Create(TaskScheduler._TASK_ACTION_TYPE.TASK_ACTION_EXEC)
             action.Id = "LogonScreenRotator"
 
-            ' This path and the copy destination above have to name the same folder. Form1_Load
+            ' This path and the copy destination above have to name the same folder. frmMain_Load
             ' recognises a logon run by this location.
             action.Path = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator\LogonScreenRotator.exe"
             action.WorkingDirectory = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator"
