@@ -6,28 +6,28 @@ Public Class frmMain
         Dim regenable As Integer = "1"
         ' The drive letter of the system folder, e.g. "C:\Windows\system32" gives "C:". The
         ' install folder and the marker file live on this drive.
-        Dim cdfolder = System.Environment.SystemDirectory.Chars(0) + ":"
+        Dim systemDrive = System.Environment.SystemDirectory.Chars(0) + ":"
         FolderCheck()
 
         ' A start from the install folder means the logon task launched it, so rotate the image
         ' and return without showing the form. The comparison is case-insensitive because the task
         ' path and the copy destination differ in case.
-        If Application.StartupPath.ToLower = cdfolder.ToLower + "\logonscreenrotator".ToLower Then
+        If Application.StartupPath.ToLower = systemDrive.ToLower + "\logonscreenrotator".ToLower Then
             LoadImages()
             BootUp()
             Exit Sub
         End If
 
-        If Directory.Exists(cdfolder + "/logonscreenrotator") Then
+        If Directory.Exists(systemDrive + "/logonscreenrotator") Then
 
             ' The marker file means OEMBackground was already set, so later starts skip the HKLM
             ' write. Deleting the marker makes the next start write it again.
-            If File.Exists(cdfolder + "/logonscreenrotator/FirstRun.bsc") Then
+            If File.Exists(systemDrive + "/logonscreenrotator/FirstRun.bsc") Then
                 LoadImages()
             Else
 
                 Try
-                    File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc").Close()
+                    File.Create(systemDrive + "/logonscreenrotator/FirstRun.bsc").Close()
                     Dim Reg As Microsoft.Win32.RegistryKey
                     Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Authentication\LogonUI\Background\", True)
                     ' regenable is an Integer, so SetValue stores a DWORD 1. Windows 7 only uses
@@ -46,8 +46,8 @@ Public Class frmMain
         Else
 
             Try
-                Directory.CreateDirectory(cdfolder + "/logonscreenrotator/")
-                File.Create(cdfolder + "/logonscreenrotator/FirstRun.bsc").Close()
+                Directory.CreateDirectory(systemDrive + "/logonscreenrotator/")
+                File.Create(systemDrive + "/logonscreenrotator/FirstRun.bsc").Close()
                 Dim Reg As Microsoft.Win32.RegistryKey
                 Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Authentication\LogonUI\Background\", True)
                 Reg.SetValue("OEMBackground", regenable)
