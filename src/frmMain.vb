@@ -383,7 +383,7 @@ Start:
     Private Sub btnSaveExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveExit.Click
         Dim scr As Integer
 
-        Dim task As TaskScheduler.TaskSchedulerClass = New TaskScheduler.TaskSchedulerClass
+        Dim scheduler As TaskScheduler.TaskSchedulerClass = New TaskScheduler.TaskSchedulerClass
 
         Do
 
@@ -441,9 +441,9 @@ Start:
             ' when started from this folder.
             File.Copy(Application.ExecutablePath, System.Environment.SystemDirectory.Chars(0) + ":\logonscreenrotator\logonscreenrotator.exe", True)
 
-            task.Connect()
+            scheduler.Connect()
 
-            Dim td As TaskScheduler.ITaskDefinition = task.NewTask(0)
+            Dim td As TaskScheduler.ITaskDefinition = scheduler.NewTask(0)
 
             ' The trigger has no user set, so the task runs at every user's logon.
             td.Triggers.Create(TaskScheduler._TASK_TRIGGER_TYPE2.TASK_TRIGGER_LOGON)
@@ -465,11 +465,11 @@ Start:
             action.Path = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator\LogonScreenRotator.exe"
             action.WorkingDirectory = System.Environment.SystemDirectory.Chars(0) + ":\LogonScreenRotator"
 
-            Dim tasks As TaskScheduler.ITaskFolder = task.GetFolder("\")
+            Dim rootFolder As TaskScheduler.ITaskFolder = scheduler.GetFolder("\")
             ' Flag 6 is create-or-update, so saving again replaces the existing
             ' "LogonScreenRotator" task instead of failing. The interactive token runs it as the
             ' user who logs on.
-            tasks.RegisterTaskDefinition("LogonScreenRotator", td, 6, "", "", TaskScheduler._TASK_LOGON_TYPE.TASK_LOGON_INTERACTIVE_TOKEN, "")
+            rootFolder.RegisterTaskDefinition("LogonScreenRotator", td, 6, "", "", TaskScheduler._TASK_LOGON_TYPE.TASK_LOGON_INTERACTIVE_TOKEN, "")
 
         Catch ex As Exception
             MessageBox.Show("Unable to add program to startup", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
