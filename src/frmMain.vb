@@ -234,10 +234,9 @@ Start:
     ''' Byte count * 0.00977 is about bytes / 102.4, so the limit of 2500 allows up to about 255,885
     ''' bytes. A 256,000-byte file gives 2501.1 and is rejected.
     ''' </summary>
-    Private Function CheckSize(ByVal File As String)
+    Private Function CheckSize(ByVal FilePath As String)
 
-        Dim FileInfo = FileLen(File)
-        Dim SizeOfFiles = FileInfo * 0.00977
+        Dim SizeOfFiles = FileLen(FilePath) * 0.00977
 
 
         If SizeOfFiles > 2500 Then
