@@ -364,13 +364,13 @@ Start:
 
             ' An oversized file only clears the box and preview. The registry keeps the previous
             ' path until the next SaveImages.
-            If CheckSize(dlgImage.FileName.ToString) = False Then
+            If CheckSize(dlgImage.FileName) = False Then
                 TxtBox.Text = ""
                 pic.ImageLocation = ""
             Else
 
-                TxtBox.Text = dlgImage.FileName.ToString
-                pic.ImageLocation = dlgImage.FileName.ToString
+                TxtBox.Text = dlgImage.FileName
+                pic.ImageLocation = dlgImage.FileName
                 Call SaveImages()
 
             End If
@@ -454,7 +454,7 @@ Start:
             td.Settings.StopIfGoingOnBatteries = False
             td.Settings.RunOnlyIfIdle = False
             ' Highest run level is needed to write under System32 and HKLM at each logon.
-            td.Principal.RunLevel = (TaskScheduler._TASK_RUNLEVEL.TASK_RUNLEVEL_HIGHEST)
+            td.Principal.RunLevel = TaskScheduler._TASK_RUNLEVEL.TASK_RUNLEVEL_HIGHEST
 
             Dim action As TaskScheduler.IExecAction = td.Actions.Create(TaskScheduler._TASK_ACTION_TYPE.TASK_ACTION_EXEC)
             action.Id = "LogonScreenRotator"
